@@ -1,0 +1,50 @@
+Option Strict Off
+Option Explicit On
+
+Module WindowsObjects
+    Declare Function ShowWindow Lib "user32" (ByVal lHwnd As IntPtr, ByVal lCmdShow As Long) As Boolean
+    Declare Function SetActiveWindow Lib "user32" (ByVal hwnd As IntPtr) As Long
+    Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Long
+
+    ''' <summary>
+    ''' Kills only the first process whose main window title matches through Like, so characters
+    ''' such as [ ? # in the title act as patterns. An empty title matches any process. Errors are
+    ''' ignored.
+    ''' </summary>
+    Public Sub Terminate(ByVal sTartgetTitile As String)
+        On Error Resume Next
+        Dim oProcess As Process
+        Dim oProcessList() As Process = Process.GetProcesses
+        For Each oProcess In oProcessList
+            If oProcess.MainWindowTitle Like "*" & sTartgetTitile & "*" Then
+                oProcess.Kill()
+                Exit For
+            End If
+        Next
+    End Sub
+    ''' <summary>
+    ''' Returns True on the first match and False when nothing matches. A focus request wins over
+    ''' bTerminate, and in that case nothing is killed.
+    ''' </summary>
+    Public Function IsWelbeRioWEBOpen(ByVal sTartgetTitile As String, _
+                                  ByVal bSetFocus As Boolean, _
+                                  ByVal bTerminate As Boolean) As Boolean
+        On Error Resume Next
+        Dim oProcess As Process
+        Dim oProcessList() As Process = Process.GetProcesses
+        For Each oProcess In oProcessList
+            If oProcess.MainWindowTitle Like "*" & sTartgetTitile & "*" Then
+                IsWelbeRioWEBOpen = True
+                If bSetFocus = True Then
+                    ShowWindow(oProcess.MainWindowHandle, 3)
+                    Exit Function
+                Else
+                    If bTerminate = True Then
+                        oProcess.Kill()
+                    End If
+                    Exit Function
+                End If
+            End If
+        Next
+    End Function
+End Module
