@@ -324,7 +324,7 @@ Module WebService
             IspecialStatus = 0
             Try
                 AddProxy(oService)
-                If oService.HasNewAnnouncements(gOperatorID, gURL, gLabelText, gLinkText, Security.EncryptText(gUserName, "ENCRYPTION_SEED"), Security.EncryptText(gPassword, "ENCRYPTION_SEED")) > 0 Then
+                If oService.HasNewAnnouncements(gOperatorID, gLabelText, gURL, gLinkText, Security.EncryptText(gUserName, "ENCRYPTION_SEED"), Security.EncryptText(gPassword, "ENCRYPTION_SEED")) > 0 Then
                     ' Announcements are the only poll here that sets LinkType.Other instead of the
                     ' chat console link.
                     gLinkType = LinkType.Other

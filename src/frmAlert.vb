@@ -106,7 +106,7 @@ Public Class frmAlert
 
                     'proxy setting
                     If drSettings.IsProxyUsernameNull = False Then Main.gProxyUserName = drSettings.ProxyUserName
-                    If drSettings.IsProxyPassword = False Then Main.gProxyPassword = drSettings.ProxyPassword
+                    If drSettings.IsProxyPasswordNull = False Then Main.gProxyPassword = drSettings.ProxyPassword
                     If drSettings.IsProxyDomainNull = False Then Main.gProxyDomain = drSettings.ProxyDomain
                     If drSettings.IsProxyPortNull = False Then Main.gProxyPort = drSettings.ProxyPort
                     If drSettings.IsProxyIP1Null = False Then Main.gProxyIP1 = drSettings.ProxyIP1
@@ -384,7 +384,7 @@ Public Class frmAlert
                                 drSettings.SetProxyUserNameNULL()
                             End If
 
-                            If drSettings.IsProxyPassword = False Then
+                            If drSettings.IsProxyPasswordNull = False Then
                                 drSettings.SetProxyPasswordNULL()
                             End If
 

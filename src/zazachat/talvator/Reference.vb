@@ -331,4 +331,99 @@ Namespace zazachat.talvator
         End Property
     End Class
     
+    ''' <summary>
+    ''' The SOAP client of the WelbeRioCHAT service. Its address is the setting of the same name in
+    ''' the program's config file.
+    ''' </summary>
+    <System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="NorbeLiaSoap", [Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class NorbeLia
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        Public Sub New()
+            MyBase.New
+            Me.Url = System.Configuration.ConfigurationManager.AppSettings("NorbeLia.zazachat.talvator.NorbeLia")
+        End Sub
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ValidateLogin", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ValidateLogin(ByVal sUserName As String, ByVal sPassword As String) As Long
+            Dim results() As Object = Me.Invoke("ValidateLogin", New Object() {sUserName, sPassword})
+            Return CType(results(0),Long)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/IsOperatorOnline", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function IsOperatorOnline(ByVal iOperatorID As Long, ByVal sUserName As String, ByVal sPassword As String) As Boolean
+            Dim results() As Object = Me.Invoke("IsOperatorOnline", New Object() {iOperatorID, sUserName, sPassword})
+            Return CType(results(0),Boolean)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/HasNewChatters", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function HasNewChatters(ByVal iOperatorID As Long, ByRef sURL As String, ByRef sLabelText As String, ByRef sLinkText As String, ByVal sUserName As String, ByVal sPassword As String) As Double
+            Dim results() As Object = Me.Invoke("HasNewChatters", New Object() {iOperatorID, sURL, sLabelText, sLinkText, sUserName, sPassword})
+            sURL = CType(results(1),String)
+            sLabelText = CType(results(2),String)
+            sLinkText = CType(results(3),String)
+            Return CType(results(0),Double)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/HasNewChatterMessages", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function HasNewChatterMessages(ByVal iOperatorID As Long, ByRef sURL As String, ByRef sLabelText As String, ByRef sLinkText As String, ByVal sUserName As String, ByVal sPassword As String) As Double
+            Dim results() As Object = Me.Invoke("HasNewChatterMessages", New Object() {iOperatorID, sURL, sLabelText, sLinkText, sUserName, sPassword})
+            sURL = CType(results(1),String)
+            sLabelText = CType(results(2),String)
+            sLinkText = CType(results(3),String)
+            Return CType(results(0),Double)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/HasCallsRequested", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function HasCallsRequested(ByVal iOperatorID As Long, ByRef sURL As String, ByRef sLabelText As String, ByRef sLinkText As String, ByVal sUserName As String, ByVal sPassword As String) As Double
+            Dim results() As Object = Me.Invoke("HasCallsRequested", New Object() {iOperatorID, sURL, sLabelText, sLinkText, sUserName, sPassword})
+            sURL = CType(results(1),String)
+            sLabelText = CType(results(2),String)
+            sLinkText = CType(results(3),String)
+            Return CType(results(0),Double)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/HasNewOperatorMessages", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function HasNewOperatorMessages(ByVal iOperatorID As Long, ByRef sURL As String, ByRef sLabelText As String, ByRef sLinkText As String, ByVal sUserName As String, ByVal sPassword As String) As Integer
+            Dim results() As Object = Me.Invoke("HasNewOperatorMessages", New Object() {iOperatorID, sURL, sLabelText, sLinkText, sUserName, sPassword})
+            sURL = CType(results(1),String)
+            sLabelText = CType(results(2),String)
+            sLinkText = CType(results(3),String)
+            Return CType(results(0),Integer)
+        End Function
+        
+        '''<remarks>The label text comes before the URL here, as in HasNewAnnouncementsCompletedEventArgs.</remarks>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/HasNewAnnouncements", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function HasNewAnnouncements(ByVal iOperatorID As Long, ByRef sLabelText As String, ByRef surl As String, ByRef sLinkText As String, ByVal sUserName As String, ByVal sPassword As String) As Double
+            Dim results() As Object = Me.Invoke("HasNewAnnouncements", New Object() {iOperatorID, sLabelText, surl, sLinkText, sUserName, sPassword})
+            sLabelText = CType(results(1),String)
+            surl = CType(results(2),String)
+            sLinkText = CType(results(3),String)
+            Return CType(results(0),Double)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/LogMeOn", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub LogMeOn(ByVal iOperatorID As Long, ByVal sUserName As String, ByVal sPassword As String)
+            Me.Invoke("LogMeOn", New Object() {iOperatorID, sUserName, sPassword})
+        End Sub
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/LogMeOff", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub LogMeOff(ByVal iOperatorID As Long, ByVal sUserName As String, ByVal sPassword As String)
+            Me.Invoke("LogMeOff", New Object() {iOperatorID, sUserName, sPassword})
+        End Sub
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetCurrentVersion", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetCurrentVersion() As String
+            Dim results() As Object = Me.Invoke("GetCurrentVersion", New Object(-1) {})
+            Return CType(results(0),String)
+        End Function
+        
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/LogError", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub LogError(ByVal app As String, ByVal errn As String, ByVal errdesc As String, ByVal notes As String)
+            Me.Invoke("LogError", New Object() {app, errn, errdesc, notes})
+        End Sub
+    End Class
+    
 End Namespace
