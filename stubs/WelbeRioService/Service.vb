@@ -104,6 +104,7 @@ Module Service
         End Using
         Dim bOut() As Byte = oOut.ToArray()
         oContext.Response.StatusCode = sStatus
+        oContext.Response.KeepAlive = False
         oContext.Response.ContentType = "text/xml; charset=utf-8"
         oContext.Response.OutputStream.Write(bOut, 0, bOut.Length)
         oContext.Response.Close()

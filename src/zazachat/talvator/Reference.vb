@@ -341,9 +341,13 @@ Namespace zazachat.talvator
     Partial Public Class NorbeLia
         Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
         
+        ' Read before the first client is made: under Mono, once System.Web is in use in some hosts
+        ' (the tests' runner), appSettings reads come back empty.
+        Private Shared ReadOnly sUrl As String = System.Configuration.ConfigurationManager.AppSettings("NorbeLia.zazachat.talvator.NorbeLia")
+        
         Public Sub New()
             MyBase.New
-            Me.Url = System.Configuration.ConfigurationManager.AppSettings("NorbeLia.zazachat.talvator.NorbeLia")
+            Me.Url = sUrl
         End Sub
         
         <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ValidateLogin", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
