@@ -8,6 +8,7 @@ Public Class StandIn
     Public Const UserName As String = "operator"
     Public Const Password As String = "secret"
     Public Const OperatorID As Integer = 42
+
     ''' <summary>The program's own service client, and the port of its address.</summary>
     Public Shared ReadOnly Client As Object = GetType(WebService).GetField("oService", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
     Public Shared ReadOnly Port As Integer = New Uri(Client.Url).Port
