@@ -5,7 +5,7 @@ Imports System.Reflection
 Imports System.Runtime.InteropServices
 
 Module PlaySound
-    Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName() As Byte, ByVal uFlags As Integer) As Integer
+    Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As IntPtr, ByVal uFlags As Integer) As Integer
     ' ' Constants for "uFlags"...
     Const SND_SYNC = 0
     Const SND_ASYNC = 1
@@ -13,6 +13,9 @@ Module PlaySound
     Const SND_LOOP = 8
     Const SND_NOSTOP = 16
     Const SND_MEMORY = 4
+    ' The sound goes on playing after sndPlaySound returns, so its bytes stay pinned until the
+    ' next sound has replaced it.
+    Private hSound As GCHandle
 
     Sub PlayWav(ByVal rName As String)
         Try
@@ -30,10 +33,14 @@ Module PlaySound
 
             ReDim snd(s.Length)
             s.Read(snd, 0, snd.Length - 1)
+            s.Close()
 
             ' ...and play it!
 
-            sndPlaySound(snd, SND_ASYNC Or SND_MEMORY)
+            Dim hPlaying As GCHandle = hSound
+            hSound = GCHandle.Alloc(snd, GCHandleType.Pinned)
+            sndPlaySound(hSound.AddrOfPinnedObject, SND_ASYNC Or SND_MEMORY)
+            If hPlaying.IsAllocated Then hPlaying.Free()
         Catch ex As Exception
             WebService.LogError("NorbeLia", ex.ToString, ex.Message.ToString, ex.Source.ToString & " | mPlaySound.PlayWav")
         End Try

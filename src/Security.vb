@@ -4,8 +4,8 @@ Imports System.Security.Cryptography
 Imports System.Text
 
 ''' <summary>
-''' Reversible encryption of the credentials: AES with a key and IV derived from the key text,
-''' written out as Base64.
+''' Reversible encryption of the credentials sent to the service: AES with a key and IV derived
+''' from the key text, written out as Base64.
 ''' </summary>
 Public Class Security
 
@@ -21,6 +21,25 @@ Public Class Security
         Using oAes As Aes = CreateAes(sKey)
             Return Encoding.UTF8.GetString(oAes.CreateDecryptor.TransformFinalBlock(bText, 0, bText.Length))
         End Using
+    End Function
+
+    ''' <summary>
+    ''' Protects the remembered settings for the current user alone (DPAPI), written out as Base64.
+    ''' </summary>
+    Public Shared Function ProtectText(ByVal sText As String) As String
+        Return Convert.ToBase64String(ProtectedData.Protect(Encoding.UTF8.GetBytes(sText), Nothing, DataProtectionScope.CurrentUser))
+    End Function
+
+    ''' <summary>
+    ''' Text that another user or machine protected can't be read here: it comes back empty, to be
+    ''' typed again.
+    ''' </summary>
+    Public Shared Function UnprotectText(ByVal sText As String) As String
+        Try
+            Return Encoding.UTF8.GetString(ProtectedData.Unprotect(Convert.FromBase64String(sText), Nothing, DataProtectionScope.CurrentUser))
+        Catch ex As CryptographicException
+            Return ""
+        End Try
     End Function
 
     Private Shared Function CreateAes(ByVal sKey As String) As Aes

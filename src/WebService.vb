@@ -136,6 +136,7 @@ Module WebService
     Public Function WelbeRioCHATLogin() As Boolean
         ' Goes through IENavigate, so nothing opens while no connection is available.
         IENavigate("http://livechat.example/livechatclient/livechatoperator/")
+        WelbeRioCHATLogin = frmWebBrowser.Visible
     End Function
     ''' <summary>
     ''' The UriBuilder is created outside the Try, so a malformed address throws to the caller
@@ -388,8 +389,8 @@ Module WebService
             Try
                 AddProxy(oService)
                 ' bOnline is cleared only after the service call returns, and a failed call leaves
-                ' it unchanged and gives False. bLoggedIN is not touched here, so the polls keep
-                ' running after log off.
+                ' it unchanged and gives False. bLoggedIN is not touched here, so the polls still
+                ' answer after log off.
                 oService.LogMeOff(gOperatorID, Security.EncryptText(gUserName, "ENCRYPTION_SEED"), Security.EncryptText(gPassword, "ENCRYPTION_SEED"))
                 LogMeOff = True
                 bOnline = False

@@ -21,6 +21,7 @@ Public Class frmAlert
 
     Private Sub SwitchIcon(ByVal iIconType As IconType)
         Try
+            Dim oOldIcon As Icon = nfiAlert.Icon
             If iIconType = IconType.LoggedOFF Then
                 nfiAlert.Icon = New Icon(Me.GetType, "zazax.ico")
                 nfiAlert.Text = "WelbeRioCHAT (" & Main.gUserName & ") - Offline"
@@ -30,6 +31,7 @@ Public Class frmAlert
                 nfiAlert.Text = "WelbeRioCHAT (" & Main.gUserName & ") - Online"
 
             End If
+            If Not oOldIcon Is Nothing Then oOldIcon.Dispose()
         Catch ex As Exception
             Dim sSource As String = ex.Source.ToString + " | frmAlert.SwitchIcon"
             WebService.LogError("NorbeLia", ex.ToString, ex.Message.ToString, sSource)
@@ -83,12 +85,12 @@ Public Class frmAlert
                     drSettings = dsSettings.Main.Rows(0)
 
                     If drSettings.IsUsernameNull = False Then
-                        Me.txtUsername.Text = Security.DecryptText(drSettings.Username.ToString, "NorbeLia")
+                        Me.txtUsername.Text = Security.UnprotectText(drSettings.Username.ToString)
                         Main.gUserName = Me.txtUsername.Text
                     End If
 
                     If drSettings.IsPasswordNull = False Then
-                        Me.txtPassword.Text = Security.DecryptText(drSettings.Password.ToString, "NorbeLia")
+                        Me.txtPassword.Text = Security.UnprotectText(drSettings.Password.ToString)
                         Main.gPassword = Me.txtPassword.Text
                     End If
 
@@ -106,7 +108,7 @@ Public Class frmAlert
 
                     'proxy setting
                     If drSettings.IsProxyUsernameNull = False Then Main.gProxyUserName = drSettings.ProxyUserName
-                    If drSettings.IsProxyPasswordNull = False Then Main.gProxyPassword = drSettings.ProxyPassword
+                    If drSettings.IsProxyPasswordNull = False Then Main.gProxyPassword = Security.UnprotectText(drSettings.ProxyPassword)
                     If drSettings.IsProxyDomainNull = False Then Main.gProxyDomain = drSettings.ProxyDomain
                     If drSettings.IsProxyPortNull = False Then Main.gProxyPort = drSettings.ProxyPort
                     If drSettings.IsProxyIP1Null = False Then Main.gProxyIP1 = drSettings.ProxyIP1
@@ -247,6 +249,7 @@ Public Class frmAlert
     Private Sub mainTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mainTimer.Tick
         If clsIdle.IdleTimeInSecs > (Main.iLogOFFTime * 60) Then
             LogOut()
+            Exit Sub
         End If
 
         Dim errType As Integer
@@ -314,6 +317,7 @@ Public Class frmAlert
             WebService.bProxyAdded = False
 
             Try
+                Main.iLogOFFTime = CInt(Me.cmbLogOFFTime.Text)
                 If Me.chkRemember.Checked Then
                     'save in config file
                     Dim dsSettings As New Settings
@@ -322,9 +326,9 @@ Public Class frmAlert
                     Dim drSettings As Settings.MainRow
                     drSettings = dsSettings.Main.NewMainRow
 
-                    drSettings.Username = Security.EncryptText(Me.txtUsername.Text.Trim, "NorbeLia")
+                    drSettings.Username = Security.ProtectText(Me.txtUsername.Text)
 
-                    drSettings.Password = Security.EncryptText(Me.txtPassword.Text.Trim, "NorbeLia")
+                    drSettings.Password = Security.ProtectText(Me.txtPassword.Text)
 
                     drSettings.RememberME = "1"
                     drSettings.LogOFFTime = CInt(Me.cmbLogOFFTime.Text)
@@ -335,11 +339,9 @@ Public Class frmAlert
                     drSettings.ProxyIP2 = Main.gProxyIP2
                     drSettings.ProxyIP3 = Main.gProxyIP3
                     drSettings.ProxyIP4 = Main.gProxyIP4
-                    drSettings.ProxyPassword = Main.gProxyPassword
+                    drSettings.ProxyPassword = Security.ProtectText(Main.gProxyPassword & "")
                     drSettings.ProxyPort = Main.gProxyPort
                     drSettings.ProxyUserName = Main.gProxyUserName
-
-                    Main.iLogOFFTime = CInt(Me.cmbLogOFFTime.Text)
 
                     dsSettings.Main.AddMainRow(drSettings)
 

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Module WindowsObjects
-    Declare Function ShowWindow Lib "user32" (ByVal lHwnd As IntPtr, ByVal lCmdShow As Long) As Boolean
+    Declare Function ShowWindow Lib "user32" (ByVal lHwnd As IntPtr, ByVal lCmdShow As Integer) As Boolean
     Declare Function SetActiveWindow Lib "user32" (ByVal hwnd As IntPtr) As Long
     Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Long
 
@@ -16,7 +16,11 @@ Module WindowsObjects
         Dim oProcess As Process
         Dim oProcessList() As Process = Process.GetProcesses
         For Each oProcess In oProcessList
-            If oProcess.MainWindowTitle Like "*" & sTartgetTitile & "*" Then
+            ' A title that can't be read (the process has exited) stays empty, so only an empty target
+            ' matches it.
+            Dim sTitle As String = ""
+            sTitle = oProcess.MainWindowTitle
+            If sTitle Like "*" & sTartgetTitile & "*" Then
                 oProcess.Kill()
                 Exit For
             End If
@@ -33,7 +37,9 @@ Module WindowsObjects
         Dim oProcess As Process
         Dim oProcessList() As Process = Process.GetProcesses
         For Each oProcess In oProcessList
-            If oProcess.MainWindowTitle Like "*" & sTartgetTitile & "*" Then
+            Dim sTitle As String = ""
+            sTitle = oProcess.MainWindowTitle
+            If sTitle Like "*" & sTartgetTitile & "*" Then
                 IsWelbeRioWEBOpen = True
                 If bSetFocus = True Then
                     ShowWindow(oProcess.MainWindowHandle, 3)

@@ -2,17 +2,21 @@ Public Class RememberedSettingsTests
     Inherits AlertTest
 
     <Fact>
-    Public Sub RememberMeKeepsEncryptedSettingsForTheNextStartAndOffClearsThem()
+    Public Sub RememberMeKeepsSettingsProtectedForTheNextStartAndOffClearsThem()
         StandIn.Start()
         Dim form As frmAlert = NewAlert()
         form.cmbLogOFFTime.Text = "60"
         Main.gProxyDomain = "CORP"
+        Main.gProxyPassword = "proxy word"
         SignIn(form, StandIn.UserName, StandIn.Password)
         Dim sSaved As String = File.ReadAllText(Application.ExecutablePath & ".Settings")
         Assert.DoesNotContain(StandIn.Password, sSaved)
         Assert.DoesNotContain(StandIn.UserName, sSaved)
+        Assert.DoesNotContain(Security.EncryptText(StandIn.Password, "NorbeLia"), sSaved)
+        Assert.DoesNotContain("proxy word", sSaved)
 
         Main.gProxyDomain = Nothing
+        Main.gProxyPassword = Nothing
         Main.iLogOFFTime = 0
         Dim again As New frmAlert
         again.Show()
@@ -21,9 +25,12 @@ Public Class RememberedSettingsTests
         Assert.Equal("60", again.cmbLogOFFTime.Text)
         Assert.Equal(60, Main.iLogOFFTime)
         Assert.Equal("CORP", Main.gProxyDomain)
+        Assert.Equal("proxy word", Main.gProxyPassword)
 
         again.chkRemember.Checked = False
+        again.cmbLogOFFTime.Text = "90"
         SignIn(again, StandIn.UserName, StandIn.Password)
+        Assert.Equal(90, Main.iLogOFFTime)
         Dim cleared As New frmAlert
         cleared.Show()
         Assert.Equal("", cleared.txtUsername.Text)
