@@ -11,7 +11,7 @@ Module WindowsObjects
     ''' such as [ ? # in the title act as patterns. An empty title matches any process. Errors are
     ''' ignored.
     ''' </summary>
-    Public Sub Terminate(ByVal sTartgetTitile As String)
+    Public Sub Terminate(ByVal sTargetTitle As String)
         On Error Resume Next
         Dim oProcess As Process
         Dim oProcessList() As Process = Process.GetProcesses
@@ -20,7 +20,7 @@ Module WindowsObjects
             ' matches it.
             Dim sTitle As String = ""
             sTitle = oProcess.MainWindowTitle
-            If sTitle Like "*" & sTartgetTitile & "*" Then
+            If sTitle Like "*" & sTargetTitle & "*" Then
                 oProcess.Kill()
                 Exit For
             End If
@@ -30,7 +30,7 @@ Module WindowsObjects
     ''' Returns True on the first match and False when nothing matches. A focus request wins over
     ''' bTerminate, and in that case nothing is killed.
     ''' </summary>
-    Public Function IsWelbeRioWEBOpen(ByVal sTartgetTitile As String, _
+    Public Function IsWelbeRioWEBOpen(ByVal sTargetTitle As String, _
                                   ByVal bSetFocus As Boolean, _
                                   ByVal bTerminate As Boolean) As Boolean
         On Error Resume Next
@@ -39,7 +39,7 @@ Module WindowsObjects
         For Each oProcess In oProcessList
             Dim sTitle As String = ""
             sTitle = oProcess.MainWindowTitle
-            If sTitle Like "*" & sTartgetTitile & "*" Then
+            If sTitle Like "*" & sTargetTitle & "*" Then
                 IsWelbeRioWEBOpen = True
                 If bSetFocus = True Then
                     ShowWindow(oProcess.MainWindowHandle, 3)
