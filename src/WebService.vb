@@ -316,13 +316,13 @@ Module WebService
     '  IF CONNECTION IS NOT AVAILABLE CAUSING EXCEPTION ERROR
     '  "AN ERROR OCCURRED WHEN TRYING TO CONNECT TO WEBSERVICE..."
     '»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»»
-    Public Function HasNewAnnouncements(ByRef IspecialStatus As Integer) As Boolean
+    Public Function HasNewAnnouncements(ByRef iSpecialStatus As Integer) As Boolean
         If bLoggedIN = False Then
             HasNewAnnouncements = False
             Exit Function
         End If
         If IsConnectionAvailable() = True Then
-            IspecialStatus = 0
+            iSpecialStatus = 0
             Try
                 AddProxy(oService)
                 If oService.HasNewAnnouncements(gOperatorID, gLabelText, gURL, gLinkText, Security.EncryptText(gUserName, "ENCRYPTION_SEED"), Security.EncryptText(gPassword, "ENCRYPTION_SEED")) > 0 Then
@@ -341,7 +341,7 @@ Module WebService
                 LogError("NorbeLia", ex.ToString, ex.Message.ToString, sSource)
             End Try
         Else
-            IspecialStatus = 13
+            iSpecialStatus = 13
             Exit Function
         End If
     End Function
