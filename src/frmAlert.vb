@@ -98,7 +98,7 @@ Public Class frmAlert
                         Me.cmbLogOFFTime.Text = drSettings.LogOFFTime
                         Main.iLogOFFTime = CInt(Me.cmbLogOFFTime.Text)
                     Else
-                        Me.cmbLogOFFTime.Text = CStr(30)
+                        Me.cmbLogOFFTime.Text = "30"
                         Main.iLogOFFTime = 30
                     End If
 
@@ -107,7 +107,7 @@ Public Class frmAlert
                     End If
 
                     'proxy setting
-                    If drSettings.IsProxyUsernameNull = False Then Main.gProxyUserName = drSettings.ProxyUserName
+                    If drSettings.IsProxyUserNameNull = False Then Main.gProxyUserName = drSettings.ProxyUserName
                     If drSettings.IsProxyPasswordNull = False Then Main.gProxyPassword = Security.UnprotectText(drSettings.ProxyPassword)
                     If drSettings.IsProxyDomainNull = False Then Main.gProxyDomain = drSettings.ProxyDomain
                     If drSettings.IsProxyPortNull = False Then Main.gProxyPort = drSettings.ProxyPort
@@ -121,7 +121,7 @@ Public Class frmAlert
 
             Else
                 'if no settings about log off is saved set to default 30 min
-                Me.cmbLogOFFTime.Text = CStr(30)
+                Me.cmbLogOFFTime.Text = "30"
                 Main.iLogOFFTime = 30
             End If
         Catch ex As Exception
@@ -375,39 +375,39 @@ Public Class frmAlert
 
 
                             If drSettings.IsLogOFFTimeNull = False Then
-                                drSettings.SetLogOFFTimeNULL()
+                                drSettings.SetLogOFFTimeNull()
                             End If
 
                             If drSettings.IsProxyDomainNull = False Then
-                                drSettings.SetProxyDomainNULL()
+                                drSettings.SetProxyDomainNull()
                             End If
 
-                            If drSettings.IsProxyUsernameNull = False Then
-                                drSettings.SetProxyUserNameNULL()
+                            If drSettings.IsProxyUserNameNull = False Then
+                                drSettings.SetProxyUserNameNull()
                             End If
 
                             If drSettings.IsProxyPasswordNull = False Then
-                                drSettings.SetProxyPasswordNULL()
+                                drSettings.SetProxyPasswordNull()
                             End If
 
                             If drSettings.IsProxyPortNull = False Then
-                                drSettings.SetProxyPortNULL()
+                                drSettings.SetProxyPortNull()
                             End If
 
                             If drSettings.IsProxyIP1Null = False Then
-                                drSettings.SetProxyIP1NULL()
+                                drSettings.SetProxyIP1Null()
                             End If
 
                             If drSettings.IsProxyIP2Null = False Then
-                                drSettings.SetProxyIP2NULL()
+                                drSettings.SetProxyIP2Null()
                             End If
 
                             If drSettings.IsProxyIP3Null = False Then
-                                drSettings.SetProxyIP3NULL()
+                                drSettings.SetProxyIP3Null()
                             End If
 
                             If drSettings.IsProxyIP4Null = False Then
-                                drSettings.SetProxyIP4NULL()
+                                drSettings.SetProxyIP4Null()
                             End If
 
                             dsSettings.WriteXml(ConfigPathname, XmlWriteMode.IgnoreSchema)
