@@ -85,12 +85,12 @@ Public Class frmAlert
                     drSettings = dsSettings.Main.Rows(0)
 
                     If drSettings.IsUsernameNull = False Then
-                        Me.txtUsername.Text = Security.UnprotectText(drSettings.Username.ToString)
+                        Me.txtUsername.Text = Security.UnprotectText(drSettings.Username)
                         Main.gUserName = Me.txtUsername.Text
                     End If
 
                     If drSettings.IsPasswordNull = False Then
-                        Me.txtPassword.Text = Security.UnprotectText(drSettings.Password.ToString)
+                        Me.txtPassword.Text = Security.UnprotectText(drSettings.Password)
                         Main.gPassword = Me.txtPassword.Text
                     End If
 
