@@ -17,10 +17,9 @@ Public Class Notification
 
             'Fill Label and Link data
 
-            Dim linkURL As String = gURL
             linklblInfo.Links.Clear()
             ' Only the first 50 characters are clickable, and the URL travels as LinkData.
-            linklblInfo.Links.Add(0, 50, linkURL)
+            linklblInfo.Links.Add(0, 50, gURL)
             linklblInfo.Text = gLinkText
             lblInfo.Text = gLabelText
         Catch ex As Exception
