@@ -73,7 +73,7 @@ Module Service
     End Function
 
     Private Sub Answer(ByVal oContext As HttpListenerContext)
-        Dim sStatus As Integer = 200
+        Dim iStatus As Integer = 200
         Dim oOut As New MemoryStream
         Using oWriter As XmlWriter = XmlWriter.Create(oOut)
             oWriter.WriteStartElement("soap", "Envelope", SoapNamespace)
@@ -93,7 +93,7 @@ Module Service
                 Next
                 oWriter.WriteEndElement()
             Catch ex As Exception
-                sStatus = 500
+                iStatus = 500
                 oWriter.WriteStartElement("soap", "Fault", SoapNamespace)
                 oWriter.WriteElementString("faultcode", "soap:Server")
                 oWriter.WriteElementString("faultstring", ex.Message)
@@ -103,7 +103,7 @@ Module Service
             oWriter.WriteEndElement()
         End Using
         Dim bOut() As Byte = oOut.ToArray()
-        oContext.Response.StatusCode = sStatus
+        oContext.Response.StatusCode = iStatus
         oContext.Response.KeepAlive = False
         oContext.Response.ContentType = "text/xml; charset=utf-8"
         oContext.Response.OutputStream.Write(bOut, 0, bOut.Length)
